@@ -331,7 +331,7 @@ Namespace ASP
             Dim ctrl As New HtmlGenericControl("label")
             Me.lblAdmitedDays = ctrl
             ctrl.ID = "lblAdmitedDays"
-            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 200px; width: 200px; color: #076BAD;margin-top:0px")
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 200px; color: #076BAD;margin-top:0px")
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                "))
             Return ctrl
@@ -551,9 +551,7 @@ Namespace ASP
             ctrl.CssClass = "NewButton"
             ctrl.ID = "btSave"
             ctrl.Text = "Save[Alt+S]"
-            ' When a CSS property is declared twice, the later declaration wins, so the button
-            ' renders 30px tall. The 100px height has no effect.
-            CType(ctrl, IAttributeAccessor).SetAttribute("Style", "height: 100px; height:30px; padding: 5px; width: 100px;")
+            CType(ctrl, IAttributeAccessor).SetAttribute("Style", "height:30px; padding: 5px; width: 100px;")
             ' With submit behaviour off, the button renders as a plain button that posts back
             ' through script rather than a submit input. Inside the UpdatePanel its click becomes
             ' an asynchronous postback, and pressing Enter in a text box does not trigger it.
@@ -661,7 +659,8 @@ Namespace ASP
             ' refresh.
             ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control9))
             ctrl.ID = "UpdatePanel1"
-            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width:100%;height:100%; ")
+            ' Mono's UpdatePanel takes no attributes, so there the panel renders without this style.
+            TryCast(CObj(ctrl), IAttributeAccessor)?.SetAttribute("style", "width:100%;height:100%; ")
             Return ctrl
         End Function
 
