@@ -270,6 +270,11 @@ Partial Class MRD_MRDDischargeAnalysisType
         End If
         Return Status
     End Function
+    <System.Web.Services.WebMethod()> _
+    Public Shared Function GetDiscAnalysisTypes(ByVal paramData As Dictionary(Of String, String)) As Dictionary(Of String, String)
+        Dim _mrdbll As New Cylaza.Mediware.CAS.Domain.MRDBLL
+        Return _mrdbll.GetDiscAnalysisTypes(paramData("text"))
+    End Function
     ''' <summary>
     ''' Matching is case-sensitive, and any unlisted code, including a lowercase one, maps to
     ''' "Other".
