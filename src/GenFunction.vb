@@ -1,6 +1,3 @@
-Imports System.Globalization
-Imports System.IO
-
 ''' <summary>
 ''' Helpers shared by the pages: client script registration, dates as text in a given format and the error log.
 ''' </summary>

@@ -1,6 +1,3 @@
-Imports System.Net
-Imports Npgsql
-
 ''' <summary>
 ''' The page as the started site serves it (start.sh sets SITE_URL and SITE_DIR), over the database of the site's
 ''' web.config. Each test writes its own inpatient, with doctors, status and analysis types named after its IpNo.
@@ -79,12 +76,13 @@ Public Class DischargeAnalysisPageTests
     End Sub
 
     <Fact>
-    Public Sub OpeningThePageBeforeDischargeAsksForTheDischarge()
+    Public Sub BeforeDischargeThePageAsksForTheDischarge()
         AddInPatient(DBNull.Value, DBNull.Value)
         Dim page As String = GetPage(Query)
         Assert.Contains("ShowError('Warning','Please do discharge entry');", page)
         Assert.Matches("id=""txt_disAnlysType""[^>]*disabled", page)
         Assert.DoesNotContain("Dr Sen", page)
+        Assert.Contains("ShowError('Warning','Please do discharge entry');", Save(Query))
     End Sub
 
     <Fact>
@@ -129,9 +127,7 @@ Public Class DischargeAnalysisPageTests
         Assert.Contains("'Select discharge analysis type'", Save(Query, "txt_disAnlysType", "", "hdnDiscAnlysCode", ""))
         Assert.Contains("'Invalid discharge analysis type'", Save(Query, "txt_disAnlysType", "Cur", "hdnDiscAnlysCode", ""))
         Assert.Contains("'Actual release date must be greater than discharge date'", Save(Query, "txtReleasedate", "04/12/2026 01:29:59 PM"))
-        Dim unknown As String = Query.Replace(IpNo, "Unknown" & IpNo)
-        Assert.Contains("'Please do discharge entry'", Save(unknown))
-        Assert.Contains("'Data Saving Failed'", Save(unknown, "txt_DischargeDate", "04/12/2026 01:30:00 PM", "txt_discType", "Sent home", "txt_disAnlysType", "Cured", "hdnDiscAnlysCode", IpNo & "1"))
+        Assert.Contains("'Data Saving Failed'", Save(Query.Replace(IpNo, "Unknown" & IpNo), "txt_DischargeDate", "04/12/2026 01:30:00 PM", "txt_discType", "Sent home", "txt_disAnlysType", "Cured", "hdnDiscAnlysCode", IpNo & "1"))
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports Npgsql
-
 Namespace Cylaza.Mediware.CAS.Domain
     ''' <summary>
     ''' Runs the SQL of the BLL classes on the PostgreSQL database of the "MRD" connection string in web.config.
