@@ -26,12 +26,11 @@ as_postgres() { runuser -u postgres -- psql -v ON_ERROR_STOP=1 -qtAc "$1"; }
 PGPASSWORD=mrd psql -h localhost -U mrd -d mrd -v ON_ERROR_STOP=1 -q -f schema.sql
 
 mkdir -p "$RUN_DIR"
-[ -f "$RUN_DIR/nginx.pid" ] && nginx -p "$RUN_DIR" -c nginx.conf -s stop 2>/dev/null || true
-[ -f "$RUN_DIR/fastcgi.pid" ] && kill "$(cat "$RUN_DIR/fastcgi.pid")" 2>/dev/null || true
+pkill -f "nginx -p $RUN_DIR " || true
+pkill -f "/socket=unix:$RUN_DIR/" || true
 sleep 1
 rm -f "$RUN_DIR/fastcgi.sock"
 nohup fastcgi-mono-server4 /applications=/:"$SITE_DIR" /socket=unix:"$RUN_DIR/fastcgi.sock" >"$RUN_DIR/fastcgi.log" 2>&1 &
-echo $! >"$RUN_DIR/fastcgi.pid"
 cat >"$RUN_DIR/nginx.conf" <<NGINX
 user root;
 pid $RUN_DIR/nginx.pid;
