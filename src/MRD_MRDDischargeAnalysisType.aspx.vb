@@ -25,7 +25,6 @@ Partial Class MRD_MRDDischargeAnalysisType
         _genFun.RunScript(Me, "DrawDatePicker();", False)
     End Sub
     Protected Sub SaveButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btSave.Click
-        Dim _genFun As New GenFunction
         If SaveAnalysisType() = True Then
             Dim sScript As String = " $('#SaveButton').attr('disabled', 'disabled');"
             ' The key mixes a timestamp with Rnd so that each registration is distinct, because
@@ -75,17 +74,15 @@ Partial Class MRD_MRDDischargeAnalysisType
             hdnServerDate.Value = DateTime.Now.ToString("yyyy/M/dd", System.Globalization.CultureInfo.InvariantCulture)
             Dim inPatientBll As New Cylaza.Mediware.CAS.Domain.InPatientBLL
             Dim careDeskBll As New Cylaza.Mediware.CAS.Domain.CareDeskBLL
-            Dim inPatient As New DataTable
-            Dim _genFun As New GenFunction
-            Dim DocCode As New DataTable
+            Dim inPatient As DataTable
+            Dim DocCode As DataTable
             ' Only Rows(0) is read. If the table is empty the outer Catch logs the error and the
             ' page stays partly filled.
             inPatient = inPatientBll.GetInPatientInfo(Request.QueryString("IpNo").ToString())
             divLbl_pId.InnerText = Request.QueryString("Pt_No").ToString()
             divLbl_IpNo.InnerText = Request.QueryString("IpNo").ToString()
 
-            Dim _genFunction As New GenFunction()
-            divLbl_AdmitDate.InnerText = _genFunction.GetDateString(inPatient.Rows(0).Item("AdmitDate"), "dd/MM/yyyy hh:mm:ss tt")
+            divLbl_AdmitDate.InnerText = _genFun.GetDateString(inPatient.Rows(0).Item("AdmitDate"), "dd/MM/yyyy hh:mm:ss tt")
 
             Dim paternt As String = "<span>"
             paternt = paternt + GetGender(inPatient.Rows(0).Item("Sex")) + " /"
@@ -132,11 +129,10 @@ Partial Class MRD_MRDDischargeAnalysisType
             End If
 
             Dim ActualDischargeDate As DateTime
-            ActualDischargeDate = Nothing
             divLbl_BedNo.InnerText = inPatient.Rows(0).Item("BedNo")
             ' The release date field is enabled only when a release date is already stored.
             If IsDBNull(inPatient.Rows(0).Item("ActualReleaseDate")) = False Then
-                txtReleasedate.Value = _genFunction.GetDateString(inPatient.Rows(0).Item("ActualReleaseDate"), "dd/MM/yyyy hh:mm:ss tt")
+                txtReleasedate.Value = _genFun.GetDateString(inPatient.Rows(0).Item("ActualReleaseDate"), "dd/MM/yyyy hh:mm:ss tt")
                 hidactualreleasedate.Value = txtReleasedate.Value
                 txtReleasedate.Disabled = False
             Else
@@ -146,7 +142,7 @@ Partial Class MRD_MRDDischargeAnalysisType
             End If
 
             If IsDBNull(inPatient.Rows(0).Item("DischargeDate")) = False Then
-                txt_DischargeDate.Value = _genFunction.GetDateString(inPatient.Rows(0).Item("DischargeDate"), "dd/MM/yyyy hh:mm:ss tt")
+                txt_DischargeDate.Value = _genFun.GetDateString(inPatient.Rows(0).Item("DischargeDate"), "dd/MM/yyyy hh:mm:ss tt")
 
                 Dim discDesc As String = _mrdbll.GetIPCStatusValue(Request.QueryString("IpNo").ToString())
                 If discDesc <> Nothing Then
@@ -157,7 +153,7 @@ Partial Class MRD_MRDDischargeAnalysisType
                 txt_disAnlysType.Disabled = False
                 ' This parses back the text formatted just above with the same format. _Disdate is
                 ' set only on this path and lives for a single request.
-                _genFunction.ConvertToDate(txt_DischargeDate.Value, _Disdate, "dd/MM/yyyy hh:mm:ss tt")
+                _genFun.ConvertToDate(txt_DischargeDate.Value, _Disdate, "dd/MM/yyyy hh:mm:ss tt")
                 ' InvariantCulture keeps the "/" separators. The time on the next line uses the
                 ' current culture's AM/PM designator.
                 HidDischargeDate.Value = _Disdate.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
@@ -166,14 +162,14 @@ Partial Class MRD_MRDDischargeAnalysisType
                 ' Admitted days are counted from the AdmitDate query value, not from the inPatient
                 ' row. Days, Hours and Minutes are components, so an admission at 10:00 AM and a
                 ' discharge three days later at 1:30 PM shows 3 Days, 3 Hours, 30 Minutes.
-                If _genFunction.ConvertToDate(Request.QueryString("AdmitDate").ToString(), ActualDischargeDate, "dd/MM/yyyy hh:mm:ss tt") Then
+                If _genFun.ConvertToDate(Request.QueryString("AdmitDate").ToString(), ActualDischargeDate, "dd/MM/yyyy hh:mm:ss tt") Then
                     Dim days As TimeSpan = _Disdate.Subtract(ActualDischargeDate)
                     lblAdmitedDays.InnerHtml = "<span class='SubText' style='margin-top:0px;'><b>Number of admitted days: </b>" + "<b>" + days.Days.ToString() + "</b>" + "Days, " + "<b>" + days.Hours.ToString() + "</b>" + "Hours, " + "<b>" + days.Minutes.ToString() + "</b>" + "Minutes</span>"
                 End If
             Else
                 txt_disAnlysType.Value = ""
                 txt_disAnlysType.Disabled = True
-                _genFunction.RunScript(Me, "ShowError('Warning','Please do discharge entry');", False)
+                _genFun.RunScript(Me, "ShowError('Warning','Please do discharge entry');", False)
                 ' Leaves the analysis type and HidMaxTime unset when no discharge has been
                 ' entered.
                 Exit Sub
@@ -187,9 +183,8 @@ Partial Class MRD_MRDDischargeAnalysisType
                     txt_disAnlysType.Value = dischargeAnalysisDesc
                 End If
             End If
-            HidMaxTime.Value = _genFunction.GetDateString(CDate(_Disdate.ToShortTimeString()), "hh:mm tt")
+            HidMaxTime.Value = _genFun.GetDateString(_Disdate, "hh:mm tt")
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -197,8 +192,6 @@ Partial Class MRD_MRDDischargeAnalysisType
         Dim sDate As DateTime
         Dim _dischargeDate As DateTime
         Try
-            Dim _mrdbll As New Cylaza.Mediware.CAS.Domain.MRDBLL
-            Dim genFun As New GenFunction
             Dim IpNo As String = Request.QueryString("IpNo").ToString()
             If txt_DischargeDate.Value <> "" Then
                 If txt_discType.Value <> "" Then
@@ -220,8 +213,7 @@ Partial Class MRD_MRDDischargeAnalysisType
                     ' The release date is optional. When it is empty, sDate keeps
                     ' DateTime.MinValue, and that value is passed to SaveDischargeAnalysisType.
                     If txtReleasedate.Value <> "" Then
-                        If _genFun.ConvertToDate(txtReleasedate.Value, sDate, "dd/MM/yyyy hh:mm:ss tt") Then
-                        End If
+                        _genFun.ConvertToDate(txtReleasedate.Value, sDate, "dd/MM/yyyy hh:mm:ss tt")
                         _genFun.ConvertToDate(txt_DischargeDate.Value, _dischargeDate, "dd/MM/yyyy hh:mm:ss tt")
                         ' A release date equal to the discharge date is accepted. Only an earlier
                         ' one is rejected.
@@ -260,8 +252,6 @@ Partial Class MRD_MRDDischargeAnalysisType
     End Function
     <System.Web.Services.WebMethod()> _
     Public Shared Function CheckDischargeExist(ByVal paramData As Dictionary(Of String, String)) As String
-        Dim _inPatientvisitGateway As New Cylaza.Mediware.CAS.Domain.InPatientVisitBLL
-        Dim _genFun As New GenFunction
         Dim Status As String
         If paramData("DiscDate") = "" Then
             Status = "1"
