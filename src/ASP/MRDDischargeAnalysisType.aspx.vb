@@ -660,6 +660,7 @@ Namespace ASP
             ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control9))
             ctrl.ID = "UpdatePanel1"
             ' Mono's UpdatePanel takes no attributes, so there the panel renders without this style.
+            ' CObj keeps the test for run time: the compiler sees the panel implement the interface and would cast directly.
             TryCast(CObj(ctrl), IAttributeAccessor)?.SetAttribute("style", "width:100%;height:100%; ")
             Return ctrl
         End Function
