@@ -75,7 +75,7 @@ Partial Class MRD_MRDDischargeAnalysisType
             Dim inPatientBll As New Cylaza.Mediware.CAS.Domain.InPatientBLL
             Dim careDeskBll As New Cylaza.Mediware.CAS.Domain.CareDeskBLL
             Dim inPatient As DataTable
-            Dim DocCode As DataTable
+            Dim doctorTable As DataTable
             ' Only Rows(0) is read. If the table is empty the outer Catch logs the error and the
             ' page stays partly filled.
             inPatient = inPatientBll.GetInPatientInfo(Request.QueryString("IpNo").ToString())
@@ -84,22 +84,22 @@ Partial Class MRD_MRDDischargeAnalysisType
 
             divLbl_AdmitDate.InnerText = _genFun.GetDateString(inPatient.Rows(0).Item("AdmitDate"), "dd/MM/yyyy hh:mm:ss tt")
 
-            Dim paternt As String = "<span>"
-            paternt = paternt + GetGender(inPatient.Rows(0).Item("Sex")) + " /"
+            Dim genderAge As String = "<span>"
+            genderAge = genderAge + GetGender(inPatient.Rows(0).Item("Sex")) + " /"
             If IsDBNull(inPatient.Rows(0).Item("YearAge")) = False Then
-                paternt = paternt + inPatient.Rows(0).Item("YearAge").ToString() & "Y" & " "
+                genderAge = genderAge + inPatient.Rows(0).Item("YearAge").ToString() & "Y" & " "
             End If
 
             If IsDBNull(inPatient.Rows(0).Item("MonthAge")) = False Then
-                paternt = paternt + inPatient.Rows(0).Item("MonthAge").ToString() & "M" & " "
+                genderAge = genderAge + inPatient.Rows(0).Item("MonthAge").ToString() & "M" & " "
             End If
             If IsDBNull(inPatient.Rows(0).Item("DayAge")) = False Then
-                paternt = paternt + inPatient.Rows(0).Item("DayAge").ToString() & "D"
+                genderAge = genderAge + inPatient.Rows(0).Item("DayAge").ToString() & "D"
             End If
-            paternt += "</span>"
+            genderAge += "</span>"
             ' The name is HTML-encoded because it is written through InnerHtml. The span holds
             ' only gender text and numeric ages.
-            divLbl_PatientName.InnerHtml = Server.HtmlEncode(Convert.ToString(inPatient.Rows(0).Item("PatientName"))) & ",    " & paternt
+            divLbl_PatientName.InnerHtml = Server.HtmlEncode(Convert.ToString(inPatient.Rows(0).Item("PatientName"))) & ",    " & genderAge
             If IsDBNull(inPatient.Rows(0).Item("DischargeDate")) = False Then
                 divLbl_DocName.InnerText = inPatient.Rows(0).Item("DoctorName")
             End If
@@ -108,17 +108,16 @@ Partial Class MRD_MRDDischargeAnalysisType
             divLbl_RoomType.InnerText = inPatient.Rows(0).Item("RoomType")
 
             If IsDBNull(inPatient.Rows(0).Item("RMC_DESC")) = False Then
-                Dim roomCharteDesc As String = inPatient.Rows(0).Item("RMC_DESC")
-                Div_Room.InnerText = roomCharteDesc
+                Div_Room.InnerText = inPatient.Rows(0).Item("RMC_DESC")
             Else
                 Div_Room.InnerText = ""
             End If
 
             If IsDBNull(inPatient.Rows(0).Item("AdmitDoCode")) = False Then
-                DocCode = careDeskBll.GetDoctorName(inPatient.Rows(0).Item("AdmitDoCode"))
-                If (DocCode.Rows.Count > 0) Then
-                    If (IsDBNull(DocCode.Rows(0).Item("DOC_NAME")) = False) Then
-                        Dim admitDoctorName As String = DocCode.Rows(0).Item("DOC_NAME").ToString()
+                doctorTable = careDeskBll.GetDoctorName(inPatient.Rows(0).Item("AdmitDoCode"))
+                If (doctorTable.Rows.Count > 0) Then
+                    If (IsDBNull(doctorTable.Rows(0).Item("DOC_NAME")) = False) Then
+                        Dim admitDoctorName As String = doctorTable.Rows(0).Item("DOC_NAME").ToString()
                         Dim pattern As String = "\b(\w|['-])+\b"
                         ' Hyphens and apostrophes count as part of a word, so only the first
                         ' letter of the whole run is raised, for example "ABC-DEF" becomes
@@ -128,7 +127,7 @@ Partial Class MRD_MRDDischargeAnalysisType
                 End If
             End If
 
-            Dim ActualDischargeDate As DateTime
+            Dim admitDate As DateTime
             divLbl_BedNo.InnerText = inPatient.Rows(0).Item("BedNo")
             ' The release date field is enabled only when a release date is already stored.
             If IsDBNull(inPatient.Rows(0).Item("ActualReleaseDate")) = False Then
@@ -162,8 +161,8 @@ Partial Class MRD_MRDDischargeAnalysisType
                 ' Admitted days are counted from the AdmitDate query value, not from the inPatient
                 ' row. Days, Hours and Minutes are components, so an admission at 10:00 AM and a
                 ' discharge three days later at 1:30 PM shows 3 Days, 3 Hours, 30 Minutes.
-                If _genFun.ConvertToDate(Request.QueryString("AdmitDate").ToString(), ActualDischargeDate, "dd/MM/yyyy hh:mm:ss tt") Then
-                    Dim days As TimeSpan = _Disdate.Subtract(ActualDischargeDate)
+                If _genFun.ConvertToDate(Request.QueryString("AdmitDate").ToString(), admitDate, "dd/MM/yyyy hh:mm:ss tt") Then
+                    Dim days As TimeSpan = _Disdate.Subtract(admitDate)
                     lblAdmitedDays.InnerHtml = "<span class='SubText' style='margin-top:0px;'><b>Number of admitted days: </b>" + "<b>" + days.Days.ToString() + "</b>" + "Days, " + "<b>" + days.Hours.ToString() + "</b>" + "Hours, " + "<b>" + days.Minutes.ToString() + "</b>" + "Minutes</span>"
                 End If
             Else
